@@ -44,6 +44,9 @@ Public Class frmCodeMasterSearch
 
     Private Sub frmCodeMasterSearch_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Icon = frmMain.Icon
+        ' The caller reads these after the dialog closes; they stay empty unless 決定 sets them.
+        strReceCode = ""
+        strReceName = ""
         ' Columns are added once here; Set_Data fills cells by index and needs them to exist.
         Dim nRet As Integer = Set_Grid()
     End Sub

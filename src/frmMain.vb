@@ -424,7 +424,7 @@ Public Class frmMain
             ' The code condition is added only when box 1 holds a code. With no code, only the
             ' date, department and outpatient or inpatient filters apply.
             If strSCode.Length > 0 Then
-                strWWhere1 = strWWhere1 & " AND " & strSCode & " IN ( a.srycd1,a.srycd2,a.srycd3,a.srycd4,a.srycd5 )"
+                strWWhere1 = strWWhere1 & " AND (a.srycd1 IN (" & strSCode & ") OR a.srycd2 IN (" & strSCode & ") OR a.srycd3 IN (" & strSCode & ") OR a.srycd4 IN (" & strSCode & ") OR a.srycd5 IN (" & strSCode & "))"
             End If
 
             If cmbSort.Text = "患者番号" Then
@@ -436,8 +436,9 @@ Public Class frmMain
                     If cmbSort.Text = "ターミナルデジット" Then
                         ' The last two characters of ptnum are the primary key, and kananame
                         ' breaks ties. For ptnum '12345', the start is 5-2+1 = 4, so the key is
-                        ' '45'.
-                        strTemp = " ORDER BY SUBSTR(ptnum,LENGTH(ptnum)-2+1,LENGTH(ptnum)),kananame"
+                        ' '45'. The key is a column of the select, as DISTINCT and UNION need.
+                        strWSelect1 = strWSelect1 & ",SUBSTR(p.ptnum,LENGTH(p.ptnum)-2+1,LENGTH(p.ptnum)) AS tdigit"
+                        strTemp = " ORDER BY tdigit,kananame"
                     End If
                 End If
             End If
@@ -453,14 +454,14 @@ Public Class frmMain
                 ' Each of these four copies strWWhere1 before the srycd1 condition is added below,
                 ' so each one joins tbl_tensu on a different slot (srycd2 to srycd5). Moving the
                 ' next assignment above them would stack two slot conditions in every copy.
-                strWWhere2 = strWWhere1 & " AND (" & strSCode & " in(t.srycd) AND t.srycd =a.srycd2 AND t.yukoedymd='99999999')"
-                strWWhere3 = strWWhere1 & " AND (" & strSCode & " in(t.srycd) AND t.srycd =a.srycd3 AND t.yukoedymd='99999999')"
-                strWWhere4 = strWWhere1 & " AND (" & strSCode & " in(t.srycd) AND t.srycd =a.srycd4 AND t.yukoedymd='99999999')"
-                strWWhere5 = strWWhere1 & " AND (" & strSCode & " in(t.srycd) AND t.srycd =a.srycd5 AND t.yukoedymd='99999999')"
+                strWWhere2 = strWWhere1 & " AND (t.srycd in(" & strSCode & ") AND t.srycd =a.srycd2 AND t.yukoedymd='99999999')"
+                strWWhere3 = strWWhere1 & " AND (t.srycd in(" & strSCode & ") AND t.srycd =a.srycd3 AND t.yukoedymd='99999999')"
+                strWWhere4 = strWWhere1 & " AND (t.srycd in(" & strSCode & ") AND t.srycd =a.srycd4 AND t.yukoedymd='99999999')"
+                strWWhere5 = strWWhere1 & " AND (t.srycd in(" & strSCode & ") AND t.srycd =a.srycd5 AND t.yukoedymd='99999999')"
 
                 ' Comes last so that the copies above are taken before the srycd1 condition is
                 ' added to strWWhere1.
-                strWWhere1 = strWWhere1 & " AND (" & strSCode & " in(t.srycd) AND t.srycd =a.srycd1 AND t.yukoedymd='99999999')"
+                strWWhere1 = strWWhere1 & " AND (t.srycd in(" & strSCode & ") AND t.srycd =a.srycd1 AND t.yukoedymd='99999999')"
 
                 ' These keys follow whatever sort order was chosen above, so rows for one patient
                 ' are listed by treatment date and then by zaiserial.
@@ -763,7 +764,7 @@ Public Class frmMain
 
             intRet = Execute_QueryNpgSQL_TimeOut(strWSQL, 1)
 
-            intRet = Log_Write("検索終了", "")
+            Log_Write("検索終了", "")
 
             If intRet = -1 Then
                 System.Windows.Forms.Cursor.Current = _
