@@ -11,17 +11,19 @@ Public Class frmKaniPass
 
     Private Sub frmKaniPass_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim datStart As Date
+        Dim strStartDay As String = Get_Ini("KaniPass", "StartDay", "")
 
         intUserComplet = -1
 
         '---初回起動日
-        If Get_Ini("KaniPass", "StartDay", "").Length = 0 Then
-            Put_Ini("KaniPass", "StartDay", Date.Today.ToString("yyyyMMdd"))
+        If strStartDay.Length = 0 Then
+            strStartDay = Date.Today.ToString("yyyyMMdd")
+            Put_Ini("KaniPass", "StartDay", strStartDay)
         End If
 
         ' A start date that cannot be read, or that lies after today, leaves no days.
         intFreeLeft = 0
-        If Date.TryParseExact(Get_Ini("KaniPass", "StartDay", ""), "yyyyMMdd", Globalization.CultureInfo.InvariantCulture,
+        If Date.TryParseExact(strStartDay, "yyyyMMdd", Globalization.CultureInfo.InvariantCulture,
                               Globalization.DateTimeStyles.None, datStart) AndAlso datStart <= Date.Today Then
             intFreeLeft = Math.Max(0, intFreeDay - (Date.Today - datStart).Days)
         End If
