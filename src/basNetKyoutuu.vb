@@ -2,7 +2,8 @@ Imports System.Text.RegularExpressions
 
 ''' <summary>
 ''' Helpers shared by the program: the ini file, the program's folder and command line, masking,
-''' the log, the CSV export, the update check and the fields of the trial dialog.
+''' the log, the CSV export, opening a page or a file, the update check and the fields of the trial
+''' dialog.
 ''' </summary>
 Module basNetKyoutuu
 
@@ -199,6 +200,19 @@ Module basNetKyoutuu
     End Function
 
     ''' <summary>
+    ''' Opens a page or a file with the program the system gives it. Mono on Linux cannot open one
+    ''' through Process.Start(name) (it throws "Cannot find the specified file"), so there the name
+    ''' is handed to xdg-open, with "/" in place of "\" for a path built with "\".
+    ''' </summary>
+    Public Sub Shell_Open(ByVal strName As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", """" & strName.Replace("\"c, "/"c) & """")
+        Else
+            Process.Start(strName)
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Reads the page at strUpdateURL and compares the first version number written in it with
     ''' the program's own. Returns 1 when the page names a newer version, 0 when not, -1 when the
     ''' page cannot be read or names none.
@@ -221,7 +235,7 @@ Module basNetKyoutuu
         If verPage > New Version(verOwn.Major, verOwn.Minor, verOwn.Build) Then
             If MessageBox.Show("新しいバージョン " & verPage.ToString & " があります。" & vbCrLf & "ページを開きますか？",
                                "バージョンアップ確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-                Process.Start(strUpdateURL)
+                Shell_Open(strUpdateURL)
             End If
             Return 1
         End If

@@ -54,7 +54,7 @@ Public Class frmKaniPass
     End Sub
 
     Private Sub cmdMemberHP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdMemberHP.Click
-        System.Diagnostics.Process.Start(strMemberHP)
+        Shell_Open(strMemberHP)
     End Sub
 
     Private Sub cmdEnd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEnd.Click

@@ -629,7 +629,7 @@ Public Class frmMain
     End Sub
 
     Private Sub mnuHelpManual_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpManual.Click
-        System.Diagnostics.Process.Start(Get_AppPath2() + "\manual.pdf")
+        Shell_Open(Get_AppPath2() + "\manual.pdf")
     End Sub
 
     Private Sub mnuHelpVerUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpVerUp.Click

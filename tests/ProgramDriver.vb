@@ -82,14 +82,19 @@ Friend Module ProgramDriver
     End Sub
 
     ''' <summary>
-    ''' Starts the program as Sub Main does, continues the trial, runs body on the main window once
-    ''' its load has ended, then closes it.
+    ''' Starts the program as Sub Main does, runs inTrial on the trial dialog and continues the
+    ''' trial, runs body on the main window once its load has ended, then closes it.
     ''' </summary>
-    Public Sub Run_Program(ByVal body As Action(Of frmMain))
+    Public Sub Run_Program(ByVal body As Action(Of frmMain), Optional ByVal inTrial As Action(Of frmKaniPass) = Nothing)
         Dim errBody As Exception = Nothing
 
         When_Shown(Of frmKaniPass)(Sub(p)
                                        strTrialText = p.lblFreeDay.Text
+                                       Try
+                                           If inTrial IsNot Nothing Then inTrial(p)
+                                       Catch ex As Exception
+                                           errBody = ex
+                                       End Try
                                        p.cmdTrial.PerformClick()
                                    End Sub)
         When_Open(Function(f) TypeOf f Is frmMain AndAlso f.Text.EndsWith("(試用中)") AndAlso Application.OpenForms.Count = 1,
@@ -104,5 +109,25 @@ Friend Module ProgramDriver
         Run_Modal(AddressOf basORCA_Shinryo_Search_Code.Main)
         If errBody IsNot Nothing Then ExceptionDispatchInfo.Capture(errBody).Throw()
     End Sub
+
+    ''' <summary>
+    ''' Runs act with BROWSER set to a script that writes what it is handed to a file, which xdg-open
+    ''' uses where no desktop is; returns what the script was handed, or "" after ten seconds.
+    ''' </summary>
+    Public Function Browser_Opened(ByVal act As Action) As String
+        Dim strOut As String = Path.Combine(Path.GetTempPath(), "orca_browser.txt")
+        Dim strScript As String = Path.Combine(Path.GetTempPath(), "orca_browser.sh")
+        File.Delete(strOut)
+        File.WriteAllText(strScript, String.Format("#!/bin/sh{0}printf %s ""$1"" > ""{1}.part"" && mv ""{1}.part"" ""{1}""{0}", vbLf, strOut))
+        Diagnostics.Process.Start("chmod", "+x """ & strScript & """").WaitForExit()
+        Environment.SetEnvironmentVariable("BROWSER", strScript)
+
+        act()
+        For i As Integer = 1 To 100
+            If File.Exists(strOut) Then Return File.ReadAllText(strOut)
+            Threading.Thread.Sleep(100)
+        Next
+        Return ""
+    End Function
 
 End Module

@@ -38,6 +38,13 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub Member_page_opens_from_the_trial_dialog_and_the_program_goes_on()
+        Reset_Settings()
+        Assert.Equal("http://www.example-vendor.example/pass/member_orca_shinryo_search_code.htm",
+                     Browser_Opened(Sub() Run_Program(Sub(m) Assert.True(m.Visible), Sub(p) p.cmdMemberHP.PerformClick())))
+    End Sub
+
+    <Fact>
     Public Sub About_box_shows_the_programs_version()
         Dim strVersion As String = ""
         Reset_Settings()

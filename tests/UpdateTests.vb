@@ -40,4 +40,16 @@ Public Class UpdateTests
         Assert.Equal({"最新バージョンです。", "バージョンアップ情報を読み込めませんでした。"}, said.Skip(1))
     End Sub
 
+    <Fact>
+    Public Sub Manual_menu_opens_the_manual_beside_the_program()
+        Dim strManual As String = Path.Combine(Get_AppPath2(), "manual.pdf")
+        Reset_Settings()
+        File.WriteAllText(strManual, "%PDF-1.4")
+        Try
+            Assert.Equal(strManual, Browser_Opened(Sub() Run_Program(Sub(m) m.mnuHelpManual.PerformClick())))
+        Finally
+            File.Delete(strManual)
+        End Try
+    End Sub
+
 End Class
