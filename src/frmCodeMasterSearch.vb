@@ -84,6 +84,9 @@ Public Class frmCodeMasterSearch
                     nRow = -1
                     cPage = 0
 
+                    ' Disabled while the rows are read, so DoEvents below cannot start another
+                    ' search in the middle of the load.
+                    Me.Enabled = False
                     Me.dgvData.Visible = False
                     Do While NpgsqlDataRdr.Read()
                         nRow = nRow + 1
@@ -95,12 +98,14 @@ Public Class frmCodeMasterSearch
                         Application.DoEvents()
                     Loop
                     Me.dgvData.Visible = True
+                    Me.Enabled = True
                     NpgsqlDataRdr.Close()
                 End If
                 ret = 0
             End With
         Catch ex As Exception
             Me.dgvData.Visible = True
+            Me.Enabled = True
             Cursor.Current = Cursors.Default
             MessageBox.Show(ex.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try

@@ -343,6 +343,7 @@ Public Class frmMain
         Dim str_txtDay2 As String
         Dim strSCode1() As String
         Dim strSCode As String
+        Dim strTCode As String = ""
 
         Try
 
@@ -451,17 +452,22 @@ Public Class frmMain
                 strWSelect1 = strWSelect1 & ",b.sryymd, t.srycd,t.name AS DName,a.zainum*10+1 as zaiserial, a.nyugaikbn, a.sryka"
                 strWFrom = strWFrom & ",tbl_tensu t"
 
+                ' With no code, every treatment of the period is listed, as in the standard mode.
+                If strSCode.Length > 0 Then
+                    strTCode = "t.srycd in(" & strSCode & ") AND "
+                End If
+
                 ' Each of these four copies strWWhere1 before the srycd1 condition is added below,
                 ' so each one joins tbl_tensu on a different slot (srycd2 to srycd5). Moving the
                 ' next assignment above them would stack two slot conditions in every copy.
-                strWWhere2 = strWWhere1 & " AND (t.srycd in(" & strSCode & ") AND t.srycd =a.srycd2 AND t.yukoedymd='99999999')"
-                strWWhere3 = strWWhere1 & " AND (t.srycd in(" & strSCode & ") AND t.srycd =a.srycd3 AND t.yukoedymd='99999999')"
-                strWWhere4 = strWWhere1 & " AND (t.srycd in(" & strSCode & ") AND t.srycd =a.srycd4 AND t.yukoedymd='99999999')"
-                strWWhere5 = strWWhere1 & " AND (t.srycd in(" & strSCode & ") AND t.srycd =a.srycd5 AND t.yukoedymd='99999999')"
+                strWWhere2 = strWWhere1 & " AND (" & strTCode & "t.srycd =a.srycd2 AND t.yukoedymd='99999999')"
+                strWWhere3 = strWWhere1 & " AND (" & strTCode & "t.srycd =a.srycd3 AND t.yukoedymd='99999999')"
+                strWWhere4 = strWWhere1 & " AND (" & strTCode & "t.srycd =a.srycd4 AND t.yukoedymd='99999999')"
+                strWWhere5 = strWWhere1 & " AND (" & strTCode & "t.srycd =a.srycd5 AND t.yukoedymd='99999999')"
 
                 ' Comes last so that the copies above are taken before the srycd1 condition is
                 ' added to strWWhere1.
-                strWWhere1 = strWWhere1 & " AND (t.srycd in(" & strSCode & ") AND t.srycd =a.srycd1 AND t.yukoedymd='99999999')"
+                strWWhere1 = strWWhere1 & " AND (" & strTCode & "t.srycd =a.srycd1 AND t.yukoedymd='99999999')"
 
                 ' These keys follow whatever sort order was chosen above, so rows for one patient
                 ' are listed by treatment date and then by zaiserial.
@@ -595,7 +601,7 @@ Public Class frmMain
 
         Catch ex As Exception
             '---ORCA接続エラー時
-            If ex.Message.IndexOf("接続の確立に失敗") > 0 Then
+            If ex.Message.IndexOf("接続の確立に失敗") >= 0 Then
                 MessageBox.Show("ORCAに接続できません。", _
                             "ORCA接続エラー", _
                             MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -784,6 +790,9 @@ Public Class frmMain
                 qRowCount = -1
                 qRowCount2 = 0
                 With dgvData
+                    ' The form is disabled while the rows are read, so DoEvents below cannot start
+                    ' another search or change the display type in the middle of the load.
+                    Me.Enabled = False
                     .Visible = False
                     Do While NpgsqlDataRdr.Read
                         strPtNum = NpgsqlDataRdr("ptnum").ToString.Trim
@@ -833,11 +842,11 @@ Public Class frmMain
 
                         qRowCount2 = qRowCount2 + 1
 
-                        ' Lets the window repaint and handle input while a large result is being
-                        ' read.
+                        ' Lets the window repaint while a large result is being read.
                         Application.DoEvents()
                     Loop
                     .Visible = True
+                    Me.Enabled = True
                 End With
                 NpgsqlDataRdr.Close()
             End If
@@ -846,6 +855,7 @@ Public Class frmMain
 
         Catch ex As Exception
             dgvData.Visible = True
+            Me.Enabled = True
             System.Windows.Forms.Cursor.Current = _
                       System.Windows.Forms.Cursors.Default
 

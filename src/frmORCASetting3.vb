@@ -8,9 +8,9 @@ Public Class frmORCASetting3
 
         Dim intStatus As Integer
 
-        ' Only the patient-number length and the main server address are required. The backup
-        ' address, login, password and timeout may be left empty.
-        If txtKeta.TextLength = 0 Or txtIPAdd.Text.Length = 0 Then
+        ' Only the patient-number length, a whole number, and the main server address are
+        ' required. The backup address, login, password and timeout may be left empty.
+        If txtKeta.TextLength = 0 Or txtIPAdd.Text.Length = 0 Or Is_Numeric(txtKeta.Text) = False Then
             MessageBox.Show("指定して下さい。", "指定エラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         Else

@@ -91,6 +91,8 @@ Public Class SearchTests
                         Assert.Equal({A, A, A}, Column(m, 9))
                         Assert.Equal({"初診料", "初診料", "初診料"}, Column(m, 10))
                         Assert.True(m.dgvData.Columns(10).Visible)
+                        Search(m)
+                        Assert.Equal({A, A, A, B, J}, Column(m, 9))
 
                         m.cmbDispType.Text = "標準"
                         Assert.Equal({"00012", "00145"}, Search(m, A))

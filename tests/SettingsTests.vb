@@ -36,11 +36,14 @@ Public Class SettingsTests
                                            f.txtKeta.Text = ""
                                            Answer_Box(said)
                                            f.cmdSave.PerformClick()
+                                           f.txtKeta.Text = "five"
+                                           Answer_Box(said)
+                                           f.cmdSave.PerformClick()
                                            f.cmdCancel.PerformClick()
                                        End Sub)
         Run_Modal(Sub() Call New frmORCASetting3().ShowDialog())
 
-        Assert.Equal({"指定して下さい。", "指定して下さい。"}, said)
+        Assert.Equal({"指定して下さい。", "指定して下さい。", "指定して下さい。"}, said)
         Assert.Equal("none", Get_Ini("ORCA2", "IPAddress", "none"))
     End Sub
 
