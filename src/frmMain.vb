@@ -338,10 +338,10 @@ Public Class frmMain
     Private Sub cmdSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSearch.Click
 
         Dim intRet As Integer
-        Dim strTemp As String = ""
+        Dim strOrderBy As String = ""
         Dim str_txtDay1 As String
         Dim str_txtDay2 As String
-        Dim strSCode1() As String
+        Dim strKaItem() As String
         Dim strSCode As String
         Dim strTCode As String = ""
 
@@ -380,8 +380,8 @@ Public Class frmMain
             If cmbKa.Text.Length > 0 Then
                 ' The items in cmbKa are built as code-name (see the load routine), so the part
                 ' before the first '-' is the department code. Text with no '-' is used whole.
-                strSCode1 = cmbKa.Text.Split("-"c)
-                strWWhereA = strWWhereA & " AND a.sryka='" & Escape_SQLString(strSCode1(0)) & "'"
+                strKaItem = cmbKa.Text.Split("-"c)
+                strWWhereA = strWWhereA & " AND a.sryka='" & Escape_SQLString(strKaItem(0)) & "'"
             End If
 
             strWWhereB = ""
@@ -429,17 +429,17 @@ Public Class frmMain
             End If
 
             If cmbSort.Text = "患者番号" Then
-                strTemp = " ORDER BY ptnum"
+                strOrderBy = " ORDER BY ptnum"
             Else
                 If cmbSort.Text = "フリガナ" Then
-                    strTemp = " ORDER BY kananame"
+                    strOrderBy = " ORDER BY kananame"
                 Else
                     If cmbSort.Text = "ターミナルデジット" Then
                         ' The last two characters of ptnum are the primary key, and kananame
                         ' breaks ties. For ptnum '12345', the start is 5-2+1 = 4, so the key is
                         ' '45'. The key is a column of the select, as DISTINCT and UNION need.
                         strWSelect1 = strWSelect1 & ",SUBSTR(p.ptnum,LENGTH(p.ptnum)-2+1,LENGTH(p.ptnum)) AS tdigit"
-                        strTemp = " ORDER BY tdigit,kananame"
+                        strOrderBy = " ORDER BY tdigit,kananame"
                     End If
                 End If
             End If
@@ -471,7 +471,7 @@ Public Class frmMain
 
                 ' These keys follow whatever sort order was chosen above, so rows for one patient
                 ' are listed by treatment date and then by zaiserial.
-                strTemp = strTemp & ",sryymd,zaiserial"
+                strOrderBy = strOrderBy & ",sryymd,zaiserial"
 
                 ' The five selects differ only in which srycd slot is joined to tbl_tensu. UNION
                 ' merges identical rows from the five, and the single ORDER BY at the end sorts
@@ -481,12 +481,12 @@ Public Class frmMain
                 & " UNION " + strWSelect1 + strWFrom + strWWhere3 + strWWhereA _
                 & " UNION " + strWSelect1 + strWFrom + strWWhere4 + strWWhereA _
                 & " UNION " + strWSelect1 + strWFrom + strWWhere5 + strWWhereA _
-                & strTemp)
+                & strOrderBy)
 
             Else
                 '---通常時
 
-                intRet = Set_Data(strWSelect1 + strWFrom + strWWhere1 + strWWhereA & strTemp)
+                intRet = Set_Data(strWSelect1 + strWFrom + strWWhere1 + strWWhereA & strOrderBy)
 
             End If
 
@@ -511,7 +511,6 @@ Public Class frmMain
     End Function
 
     Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim strLastDate As String = ""
         Dim intRet As Integer
         Dim i As Integer = 0
         Dim strCommandLine As String
@@ -737,17 +736,11 @@ Public Class frmMain
     Private Function Set_Data(ByVal strWSQL As String) As Integer
 
         Dim intRet As Integer = -1
-        Dim intRecCount As Integer
-        Dim qColCount As Integer, qRowCount As Integer, qRowCount2 As Integer
+        Dim qRowCount As Integer
         Dim strPtNum As String, strKana As String, strName As String
         Dim strBirthday As String
-        Dim qDecimal As Decimal
 
-        intRecCount = 0
-        qRowCount2 = 0
-        qColCount = 0
         qRowCount = 0
-        qDecimal = 0
 
         Dim strSex As String
         '------------------------------------------------------
@@ -788,7 +781,6 @@ Public Class frmMain
                 '---レコードがある場合
                 '---データグリッドへ追加！！
                 qRowCount = -1
-                qRowCount2 = 0
                 With dgvData
                     ' The form is disabled while the rows are read, so DoEvents below cannot start
                     ' another search or change the display type in the middle of the load.
@@ -839,8 +831,6 @@ Public Class frmMain
                             .Rows(qRowCount).Cells(9).Value = NpgsqlDataRdr("srycd").ToString.Trim
                             .Rows(qRowCount).Cells(10).Value = NpgsqlDataRdr("Dname").ToString.Trim
                         End If
-
-                        qRowCount2 = qRowCount2 + 1
 
                         ' Lets the window repaint while a large result is being read.
                         Application.DoEvents()
@@ -972,23 +962,22 @@ Public Class frmMain
     ''' </summary>
     Public Function Set_Grid_Visible() As Integer
 
-        Dim strDayEnd As String
-        Dim intRet As Integer
+        Dim strDispType As String
 
-        strDayEnd = cmbDispType.Text
+        strDispType = cmbDispType.Text
 
         With dgvData
 
             '---診療日
-            .Columns(8).Visible = (strDayEnd = "詳細")
+            .Columns(8).Visible = (strDispType = "詳細")
 
             '-----------------------------------------------
             '---コード
             .Columns(9).HeaderText = "コード"
-            .Columns(9).Visible = (strDayEnd = "詳細")
+            .Columns(9).Visible = (strDispType = "詳細")
 
             '---名称
-            .Columns(10).Visible = (strDayEnd = "詳細")
+            .Columns(10).Visible = (strDispType = "詳細")
 
         End With
 
