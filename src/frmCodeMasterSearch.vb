@@ -53,18 +53,7 @@ Public Class frmCodeMasterSearch
 
     Private Function Set_Data(ByVal strWSQL As String) As Integer
         Dim ret As Integer = -1
-        Dim i As Integer
-        Dim nMax As Integer
-        Dim Dm As Integer
-
         Dim nRow As Integer = 0
-        Dim cPage As Integer = 0
-        Dim Dc As Integer = 0
-        Dim lNo As Integer = 0
-        Dim nCnt As Decimal = 0
-
-        Dim wHospId As String = ""
-        Dim wMaster As String = ""
 
         Try
             With Me.dgvData
@@ -82,7 +71,6 @@ Public Class frmCodeMasterSearch
                     ' Starts at -1 so the first added row is index 0. This holds because the grid
                     ' was cleared and has no new-row placeholder.
                     nRow = -1
-                    cPage = 0
 
                     ' Disabled while the rows are read, so DoEvents below cannot start another
                     ' search in the middle of the load.
@@ -115,7 +103,7 @@ Public Class frmCodeMasterSearch
 
     Private Function Set_Grid() As Integer
         Dim ret As Integer = 0
-        Dim Ctxt As DataGridViewColumn
+        Dim col As DataGridViewColumn
         Cursor.Current = Cursors.WaitCursor
         Try
             With Me.dgvData
@@ -138,8 +126,8 @@ Public Class frmCodeMasterSearch
                 .Columns(2).Width = 90
                 .Columns(2).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
 
-                For Each Ctxt In .Columns
-                    Ctxt.SortMode = DataGridViewColumnSortMode.NotSortable
+                For Each col In .Columns
+                    col.SortMode = DataGridViewColumnSortMode.NotSortable
                 Next
                 Me.dgvData.SelectionMode = DataGridViewSelectionMode.FullRowSelect
                 .Visible = True
